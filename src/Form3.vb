@@ -1,0 +1,35 @@
+Public Class Form3
+
+#Region " Form - Variables "
+    Private IsStop As Boolean
+#End Region
+
+#Region " Form - Methods "
+    ''' <summary>
+    ''' Each press enables one of Timer1 and Timer2 and disables the other, switching between
+    ''' running and paused.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If IsStop = False Then
+            Form1.Timer1.Enabled = False
+            Form1.Timer2.Enabled = True
+            Button1.Text = "Restart"
+            IsStop = True
+        Else
+            Form1.Timer1.Enabled = True
+            Form1.Timer2.Enabled = False
+            Button1.Text = "Pause"
+            IsStop = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Each load starts unpaused, matching the Pause caption.
+    ''' </summary>
+    Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        IsStop = False
+    End Sub
+
+#End Region
+
+End Class
