@@ -501,6 +501,68 @@ Partial Public Class Form1
 
     Public Delegate Sub AddDataDelegate2(ByVal str As String)
 
+    ''' <summary>
+    ''' Sends one command and logs it in RichTextBox1. A query (ending in "?") reads its reply at
+    ''' once, so query and reply stay paired, and logs the reply in RichTextBox2. Exceptions reach
+    ''' the caller, which shows them.
+    ''' </summary>
+    Private Sub WriteInvoke(ByVal cmd As String)
+        SerialPort1.WriteLine(cmd)
+        Invoke(New AddDataDelegate(AddressOf AddData), cmd)
+        If cmd.EndsWith("?") Then
+            Invoke(New AddDataDelegate2(AddressOf AddData2), SerialPort1.ReadLine())
+        End If
+    End Sub
+
+    Private Sub AddData(ByVal str As String)
+        RichTextBox1.AppendText(LogLine(str))
+    End Sub
+
+    Private Sub AddData2(ByVal str As String)
+        RichTextBox2.AppendText(LogLine(str))
+    End Sub
+
+    ''' <summary>
+    ''' One log line without the reply's CR, led by the time while CheckBox16 is checked.
+    ''' </summary>
+    Private Function LogLine(ByVal str As String) As String
+        If CheckBox16.Checked Then
+            str = Now.ToString("HH:mm:ss") & " " & str
+        End If
+        Return str.TrimEnd(ControlChars.Cr) & vbLf
+    End Function
+
+    ''' <summary>
+    ''' Sends the setpoint of the present FCC. Its callers have no Try, so errors are shown here.
+    ''' </summary>
+    Private Sub SetAll()
+        Try
+            Select Case FCC
+                Case 0, 1
+                    WriteInvoke("CVV " & TextBox33.Text)
+                Case 2
+                    WriteInvoke("CCA " & TextBox35.Text)
+                Case 3, 4
+                    WriteInvoke("TCC " & ComboBox2.Text & "," & TextBox37.Text)
+            End Select
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Stops every timer, hides the warnings and closes the port.
+    ''' </summary>
+    Private Sub Disconnect()
+        Timer1.Enabled = False
+        Timer2.Enabled = False
+        Timer3.Enabled = False
+        Timer4.Enabled = False
+        Label12.Visible = False
+        Label14.Visible = False
+        SerialPort1.Close()
+    End Sub
+
     Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button28.Click
         MessageBox.Show("SS7012 Sample Software" & vbCrLf & "ver. 1.02" & vbCrLf & "Copyright (C) 2009 Example Instruments Co., Ltd. All Rights Reserved.", "SS7012 Sample Software", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
