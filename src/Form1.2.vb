@@ -563,6 +563,75 @@ Partial Public Class Form1
         SerialPort1.Close()
     End Sub
 
+    ''' <summary>
+    ''' Lists the serial ports. ComboBox1 stays editable, so a port path can be typed as well.
+    ''' </summary>
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ComboBox1.Items.AddRange(SerialPort.GetPortNames())
+    End Sub
+
+    ''' <summary>
+    ''' Opens the port named in ComboBox1 and starts polling.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Try
+            SerialPort1.PortName = ComboBox1.Text
+            SerialPort1.Open()
+            Timer2.Enabled = True
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+        End Try
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Disconnect()
+    End Sub
+
+    ''' <summary>
+    ''' Sends one command, showing any error.
+    ''' </summary>
+    Private Sub Send(ByVal cmd As String)
+        Try
+            WriteInvoke(cmd)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Button3 to Button7 select source function 0 to 4.
+    ''' </summary>
+    Private Sub FCC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, Button4.Click, Button5.Click, Button6.Click, Button7.Click
+        Send("FCC " & Array.IndexOf(New Button() {Button3, Button4, Button5, Button6, Button7}, sender))
+    End Sub
+
+    ''' <summary>
+    ''' Button18, Button14, Button15, Button16 and Button17 select measure function 0 to 4, in the
+    ''' order Timer2_Tick_1 highlights them.
+    ''' </summary>
+    Private Sub FCM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click, Button14.Click, Button15.Click, Button16.Click, Button17.Click
+        Send("FCM " & Array.IndexOf(New Button() {Button18, Button14, Button15, Button16, Button17}, sender))
+    End Sub
+
+    ''' <summary>
+    ''' Button11 turns the output on, Button12 off.
+    ''' </summary>
+    Private Sub OUT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click, Button12.Click
+        Send(If(sender Is Button11, "OUT 1", "OUT 0"))
+    End Sub
+
+    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
+        Send("ZER")
+    End Sub
+
+    ''' <summary>
+    ''' The Set buttons send the setpoint and end the edit, as Button27 does.
+    ''' </summary>
+    Private Sub Set_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button30.Click, Button31.Click, Button32.Click
+        SetAll()
+        InEdit = False
+    End Sub
+
     Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button28.Click
         MessageBox.Show("SS7012 Sample Software" & vbCrLf & "ver. 1.02" & vbCrLf & "Copyright (C) 2009 Example Instruments Co., Ltd. All Rights Reserved.", "SS7012 Sample Software", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
