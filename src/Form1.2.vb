@@ -632,6 +632,32 @@ Partial Public Class Form1
         InEdit = False
     End Sub
 
+    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
+        Send(TextBox1.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Saves the received log (RichTextBox2) to a text file.
+    ''' </summary>
+    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
+        If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
+            Try
+                System.IO.File.WriteAllText(SaveFileDialog1.FileName, RichTextBox2.Text)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            End Try
+        End If
+    End Sub
+
+    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
+        RichTextBox1.Clear()
+        RichTextBox2.Clear()
+    End Sub
+
+    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
+        Form2.Show()
+    End Sub
+
     Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button28.Click
         MessageBox.Show("SS7012 Sample Software" & vbCrLf & "ver. 1.02" & vbCrLf & "Copyright (C) 2009 Example Instruments Co., Ltd. All Rights Reserved.", "SS7012 Sample Software", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
