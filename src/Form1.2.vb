@@ -23,6 +23,15 @@ Partial Public Class Form1
     Private ROV As Integer
 
     Private RBT As Integer
+
+    ''' <summary>
+    ''' The step program's present row (1 to 15), its present pass and the passes in all.
+    ''' </summary>
+    Private Row As Integer
+
+    Private Pass As Integer
+
+    Private Passes As Integer
 #End Region
 
 #Region " Form - Controls "
@@ -656,6 +665,90 @@ Partial Public Class Form1
 
     Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
         Form2.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Button8 checks every row of the step program, Button9 unchecks them.
+    ''' </summary>
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click, Button9.Click
+        For i As Integer = 1 To 15
+            CType(Controls("CheckBox" & i), CheckBox).Checked = (sender Is Button8)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Empties the command and time boxes of every row.
+    ''' </summary>
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
+        For i As Integer = 1 To 15
+            Controls("TextBox" & 2 * i).Text = ""
+            Controls("TextBox" & 2 * i + 1).Text = ""
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Starts the step program: polling stops, Form3 shows the pass and the progress over the
+    ''' rows in use, and Timer1 sends the rows.
+    ''' </summary>
+    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
+        Try
+            Passes = Integer.Parse(TextBox32.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            Exit Sub
+        End Try
+        Timer2.Enabled = False
+        Pass = 1
+        Row = 0
+        Form3.Show()
+        Form3.Label4.Text = Pass
+        Form3.Label1.Text = Passes
+        Form3.ProgressBar1.Value = 0
+        Form3.ProgressBar1.Maximum = 0
+        For i As Integer = 1 To 15
+            If CType(Controls("CheckBox" & i), CheckBox).Checked Then
+                Form3.ProgressBar1.Maximum += 1
+            End If
+        Next
+        Timer1.Interval = 100
+        Timer1.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Sends the next row in use, then waits that row's seconds. After the last row the next pass
+    ''' begins; after the last pass the program ends.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        Try
+            Do
+                Row += 1
+                If Row > 15 Then
+                    If Pass >= Passes Then
+                        Button24_Click(sender, e)
+                        Exit Sub
+                    End If
+                    Pass += 1
+                    Row = 1
+                    Form3.Label4.Text = Pass
+                    Form3.ProgressBar1.Value = 0
+                End If
+            Loop Until CType(Controls("CheckBox" & Row), CheckBox).Checked
+            WriteInvoke(Controls("TextBox" & 2 * Row).Text)
+            Timer1.Interval = Double.Parse(Controls("TextBox" & 2 * Row + 1).Text) * 1000
+            Form3.ProgressBar1.Value += 1
+        Catch ex As Exception
+            Button24_Click(sender, e)
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Ends the step program: Timer1 off, Form3 closed, polling on again.
+    ''' </summary>
+    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
+        Timer1.Enabled = False
+        Form3.Close()
+        Timer2.Enabled = SerialPort1.IsOpen
     End Sub
 
     Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button28.Click
