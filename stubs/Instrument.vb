@@ -37,12 +37,18 @@ Module Instrument
         Dim name As String = cmd.Split(" "c)(0).ToUpperInvariant()
         Dim out As Double() = Output()
         Select Case name
-            Case "RMV?", "RDC?"
-                Return Reading(out, 1, name = "RDC?")
-            Case "RMC?", "RDV?"
-                Return Reading(out, 0, name = "RDV?")
-            Case "RMT?", "RDT?"
-                Return Reading(out, 2, name = "RDT?")
+            Case "RMC?"
+                Return Format(out(0))
+            Case "RMV?"
+                Return Format(out(1))
+            Case "RMT?"
+                Return Format(out(2))
+            Case "RDV?"
+                Return Format(out(0) - Zero(0))
+            Case "RDC?"
+                Return Format(out(1) - Zero(1))
+            Case "RDT?"
+                Return Format(out(2) - Zero(2))
             Case "ZER"
                 Zero = out
             Case Else
@@ -96,16 +102,6 @@ Module Instrument
             End Select
         End If
         Return New Double() {v, i, t}
-    End Function
-
-    ''' <summary>
-    ''' A monitor reading, or with measured set, the measure input's reading less ZER's offset.
-    ''' </summary>
-    Private Function Reading(ByVal out As Double(), ByVal index As Integer, ByVal measured As Boolean) As String
-        If measured Then
-            Return Format(out(index) - Zero(index))
-        End If
-        Return Format(out(index))
     End Function
 
     Private Function Number(ByVal s As String) As Double
