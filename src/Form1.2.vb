@@ -164,6 +164,8 @@ Partial Public Class Form1
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            ' Drops a reply that comes after the timeout, or the next query would read it.
+            SerialPort1.DiscardInBuffer()
         End Try
 
     End Sub
@@ -184,17 +186,20 @@ Partial Public Class Form1
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            SerialPort1.DiscardInBuffer()
 
         End Try
     End Sub
 
     ''' <summary>
     ''' Polls the instrument state and redraws the form. It runs on the UI thread, so each tick
-    ''' blocks for several serial round trips in a row.
+    ''' blocks for several serial round trips in a row. Timer2 is off until the tick ends, so an
+    ''' error box, which pumps messages, cannot start another poll.
     ''' </summary>
     Private Sub Timer2_Tick_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         ' After the first tick, ticks run every 200 ms whatever interval was set at design time.
         Timer2.Interval = 200
+        Timer2.Enabled = False
         Try
             SerialPort1.WriteLine("FCC?")
             ' Integer.Parse accepts the CR left by ReadLine as trailing white space. Any
@@ -264,6 +269,7 @@ Partial Public Class Form1
 
                     Catch ex As Exception
                         MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+                        SerialPort1.DiscardInBuffer()
                     End Try
 
                 End If
@@ -290,6 +296,7 @@ Partial Public Class Form1
 
                     Catch ex As Exception
                         MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+                        SerialPort1.DiscardInBuffer()
                     End Try
 
                 End If
@@ -316,6 +323,7 @@ Partial Public Class Form1
 
                     Catch ex As Exception
                         MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+                        SerialPort1.DiscardInBuffer()
                     End Try
 
                 End If
@@ -352,6 +360,7 @@ Partial Public Class Form1
                         End If
                     Catch ex As Exception
                         MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+                        SerialPort1.DiscardInBuffer()
                     End Try
                 End If
             Case 4
@@ -384,6 +393,7 @@ Partial Public Class Form1
                         End If
                     Catch ex As Exception
                         MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+                        SerialPort1.DiscardInBuffer()
 
                     End Try
 
@@ -493,6 +503,7 @@ Partial Public Class Form1
 
         End If
 
+        Timer2.Enabled = True
     End Sub
 
     ''' <summary>

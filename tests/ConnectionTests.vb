@@ -50,6 +50,21 @@ Public Class ConnectionTests
         Assert.Equal("mA", Ui(Function() Form.Label11.Text))
         Click(Form.Button12)
         Assert.True(Until(Function() Form.Label5.Text = ""))
+        ' A zero read timeout, set as the poll turns Button27 on just before the monitor read, makes
+        ' that read time out and its reply come late: the error shows, and the late reply is not
+        ' taken for the next query.
+        Dim late As EventHandler = Nothing
+        late = Sub()
+                   RemoveHandler Form.Button27.EnabledChanged, late
+                   Form.SerialPort1.ReadTimeout = 0
+               End Sub
+        Ui(Sub() AddHandler Form.Button27.EnabledChanged, late)
+        Click(Form.Button11)
+        Assert.True(Answer("Error", Sub(box)
+                                        Form.SerialPort1.ReadTimeout = 1000
+                                        box.Close()
+                                    End Sub))
+        Assert.True(Until(Function() Form.Label5.Text.StartsWith("6.0000") AndAlso Form.SerialPort1.IsOpen))
     End Sub
 
     <Fact>
