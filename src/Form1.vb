@@ -133,16 +133,16 @@ Partial Public Class Form1
         End If
     End Sub
     ''' <summary>
-    ''' Reads the monitor value only while OUT is 1, with c2 as the unit text shown beside it. Any
+    ''' Reads the monitor value only while OUT is 1, with the unit text shown beside it. Any
     ''' other OUT clears both labels without touching the port.
     ''' </summary>
-    Private Sub MonitorQuery(ByVal c1 As String, ByVal c2 As String)
+    Private Sub MonitorQuery(ByVal command As String, ByVal unit As String)
         Try
 
             If OUT = 1 Then
                 ' Each WriteLine must be followed by its ReadLine before the next command, or
                 ' later replies are paired with the wrong query.
-                SerialPort1.WriteLine(c1)
+                SerialPort1.WriteLine(command)
 
                 ' ReadLine blocks the UI thread until a line arrives or the port's read timeout
                 ' expires.
@@ -153,7 +153,7 @@ Partial Public Class Form1
                     Label11.Text = ""
 
                 Else
-                    Label11.Text = c2
+                    Label11.Text = unit
 
                 End If
 
@@ -173,15 +173,15 @@ Partial Public Class Form1
     ''' Same request and unit handling as MonitorQuery, but runs in every measurement mode
     ''' regardless of OUT.
     ''' </summary>
-    Private Sub MeasureQuery(ByVal c1 As String, ByVal c2 As String)
+    Private Sub MeasureQuery(ByVal command As String, ByVal unit As String)
         Try
-            SerialPort1.WriteLine(c1)
+            SerialPort1.WriteLine(command)
             Label8.Text = SerialPort1.ReadLine()
             If Label8.Text = "CMD ERR" & vbCr Then
                 Label16.Text = ""
 
             Else
-                Label16.Text = c2
+                Label16.Text = unit
 
             End If
         Catch ex As Exception
