@@ -349,8 +349,7 @@ Partial Public Class Form1
                         ' the second are ignored. A reply without a comma updates TextBox37 only
                         ' and keeps the previous ComboBox2 text.
                         SerialPort1.WriteLine("TCC?")
-                        Dim s As String = SerialPort1.ReadLine()
-                        Dim arrStatus As String() = s.Split(New Char() {","c})
+                        Dim arrStatus As String() = SerialPort1.ReadLine().Split(New Char() {","c})
                         If arrStatus.Length > 1 Then
                             ComboBox2.Text = arrStatus(0)
                             TextBox37.Text = arrStatus(1)
@@ -382,8 +381,7 @@ Partial Public Class Form1
                 If InEdit = False Then
                     Try
                         SerialPort1.WriteLine("TCC?")
-                        Dim s As String = SerialPort1.ReadLine()
-                        Dim arrStatus As String() = s.Split(New Char() {","c})
+                        Dim arrStatus As String() = SerialPort1.ReadLine().Split(New Char() {","c})
                         If arrStatus.Length > 1 Then
                             ComboBox2.Text = arrStatus(0)
                             TextBox37.Text = arrStatus(1)
