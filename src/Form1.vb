@@ -73,7 +73,7 @@ Partial Public Class Form1
     ''' Requests one measurement reading, using the query that matches the current FCM value.
     ''' </summary>
     Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
-        ' Indexed by FCM, so the order must follow the FCM cases in Timer2_Tick_1. Slot 0 is empty
+        ' Indexed by FCM, so the order must follow the FCM cases in Timer2_Tick. Slot 0 is empty
         ' because FCM 0 sends nothing. An FCM above 4 raises IndexOutOfRangeException, which is
         ' shown as an error.
         Dim Command As String() = New String(4) {"", "RDV?", "RDV?", "RDC?", "RDT?"}
@@ -100,7 +100,7 @@ Partial Public Class Form1
             InEdit = False
         End If
 
-        ' Indexed by FCC 0 to 4, giving the same monitor query each FCC case of Timer2_Tick_1
+        ' Indexed by FCC 0 to 4, giving the same monitor query each FCC case of Timer2_Tick
         ' uses. Any other FCC throws and is reported in the catch.
         Dim command As String() = New String(4) {"RMV?", "RMV?", "RMC?", "RMT?", "RMT?"}
 
@@ -196,7 +196,7 @@ Partial Public Class Form1
     ''' blocks for several serial round trips in a row. Timer2 is off until the tick ends, so an
     ''' error box, which pumps messages, cannot start another poll.
     ''' </summary>
-    Private Sub Timer2_Tick_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         ' After the first tick, ticks run every 200 ms whatever interval was set at design time.
         Timer2.Interval = 200
         Timer2.Enabled = False
@@ -625,7 +625,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Button18, Button14, Button15, Button16 and Button17 select measure function 0 to 4, in the
-    ''' order Timer2_Tick_1 highlights them.
+    ''' order Timer2_Tick highlights them.
     ''' </summary>
     Private Sub FCM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click, Button14.Click, Button15.Click, Button16.Click, Button17.Click
         Send("FCM " & Array.IndexOf(New Button() {Button18, Button14, Button15, Button16, Button17}, sender))
