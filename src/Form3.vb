@@ -1,7 +1,7 @@
 Public Class Form3
 
 #Region " Form - Variables "
-    Private IsStop As Boolean
+    Private IsPaused As Boolean
 #End Region
 
 #Region " Form - Methods "
@@ -10,16 +10,16 @@ Public Class Form3
     ''' running and paused.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        If IsStop = False Then
+        If IsPaused = False Then
             Form1.Timer1.Enabled = False
             Form1.Timer2.Enabled = True
             Button1.Text = "Restart"
-            IsStop = True
+            IsPaused = True
         Else
             Form1.Timer1.Enabled = True
             Form1.Timer2.Enabled = False
             Button1.Text = "Pause"
-            IsStop = False
+            IsPaused = False
         End If
     End Sub
 
@@ -27,7 +27,7 @@ Public Class Form3
     ''' Each load starts unpaused, matching the Pause caption.
     ''' </summary>
     Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        IsStop = False
+        IsPaused = False
     End Sub
 
 #End Region
