@@ -679,7 +679,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Button8 checks every row of the step program, Button9 unchecks them.
     ''' </summary>
-    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click, Button9.Click
+    Private Sub AllOnOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click, Button9.Click
         For i As Integer = 1 To 15
             CType(Controls("CheckBox" & i), CheckBox).Checked = (sender Is Button8)
         Next
